@@ -300,7 +300,6 @@
         '
         'SerialPort1
         '
-        Me.SerialPort1.DiscardNull = true
         Me.SerialPort1.DtrEnable = true
         Me.SerialPort1.ReadBufferSize = 1024
         Me.SerialPort1.WriteBufferSize = 512

@@ -11,14 +11,14 @@ Module modMain
 
     Public Sub Main()
         'load the form
-        frmMain.Show()
+        Application.Run(frmMain)
     End Sub
 
     Public Function getDecimalTimeSinceMidnight() As Double
         Dim sTime As String
         Dim lSecondsSinceMidnight As Integer
         sTime = TimeString
-        lSecondsSinceMidnight = CInt(Timer)
+        lSecondsSinceMidnight = CInt(DateAndTime.Timer)
         ' Timer counts seconds since midnight, rounded here to whole seconds; 45000 seconds gives
         ' 12.5 hours.
         getDecimalTimeSinceMidnight = lSecondsSinceMidnight / 3600
