@@ -45,6 +45,56 @@ Partial Friend Class frmMain
         Me.Close()
     End Sub
 
+    Private Sub cmdStart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStart.Click
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Start")
+            Exit Sub
+        End Try
+
+        If appExcelForUs Is Nothing Then
+            OpenWorkbookForUser()
+            ' Rows already in an opened spreadsheet are kept: logging goes on below them.
+            ExcelRowNumber = 1
+            Do While CStr(wbForUser.Worksheets(1).Cells(ExcelRowNumber, 1).Value) <> ""
+                ExcelRowNumber = ExcelRowNumber + 1
+            Loop
+        End If
+
+        OperationalMode = MODE_ENABLED
+        cmdStart.Enabled = False
+        cmdComPorts.Enabled = False
+        cmdPause.Enabled = True
+        cmdStop.Enabled = True
+        cmdPause.BringToFront()
+        panComPort.BackColor = System.Drawing.Color.Lime
+        panComPort.Refresh()
+        panExcel.BackColor = System.Drawing.Color.Lime
+        panExcel.Refresh()
+        panStatus.Text = "Ready"
+        panStatus.Refresh()
+    End Sub
+
+    'The stopping that Stop and closing share. Excel and the workbook stay open.
+    Private Sub SharedStop()
+        If SerialPort1.IsOpen Then
+            SerialPort1.Close()
+        End If
+        cmdStart.Enabled = True
+        cmdComPorts.Enabled = True
+        cmdPause.Enabled = False
+        cmdResume.Enabled = False
+        cmdStop.Enabled = False
+        cmdPause.BringToFront()
+        panComPort.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
+        panComPort.Refresh()
+        panExcel.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
+        panExcel.Refresh()
+        panStatus.Text = "Stopped"
+        panStatus.Refresh()
+    End Sub
+
     Private Sub cmdComPorts_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdComPorts.Click
         Me.SerialPort1.PortName = frmComPort.GetPort()
         Me.lblComPort.Text = Me.SerialPort1.PortName
@@ -184,6 +234,37 @@ Partial Friend Class frmMain
         End If
 
     End Function
+    'Writes the received line in InBuffer to the next row: the time, then its space-delimited values.
+    Private Sub ProcessInBuffer()
+        Dim sRaw As String
+        Dim sToken As String = ""
+        Dim iCol As Short
+
+        ' Null characters are dropped, as the port's DiscardNull would (Mono's SerialPort lacks it).
+        InBuffer = Replace(InBuffer, vbNullChar, "")
+        BytesReceived = BytesReceived + Len(InBuffer)
+        panStatus.Text = "Bytes Received: " & BytesReceived.ToString
+        panStatus.Refresh()
+
+        sRaw = Replace(Replace(InBuffer, vbCr, ""), vbLf, "")
+        InBuffer = ""
+
+        ExcelRow(1, 1) = CStr(getDecimalTimeSinceMidnight())
+        iCol = 1
+        Do While iCol < 256
+            If Not getNextToken(sRaw, sToken) Then Exit Do
+            iCol = iCol + 1
+            ExcelRow(1, iCol) = sToken
+        Loop
+        ' A blank line has no values and writes no row.
+        If iCol = 1 Then Exit Sub
+
+        For intIndex As Short = 1 To iCol
+            wbForUser.Worksheets(1).Cells(ExcelRowNumber, intIndex).Value = ExcelRow(1, intIndex)
+        Next intIndex
+        ExcelRowNumber = ExcelRowNumber + 1
+    End Sub
+
     'Handle Communication port events
 
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived

@@ -14,6 +14,24 @@ Module modMain
         Application.Run(frmMain)
     End Sub
 
+    'Starts Excel and opens the user's spreadsheet in My Documents, or a new workbook when there is
+    'none. The program's own folder stands in where My Documents can't be had.
+    Public Sub OpenWorkbookForUser()
+        Dim sFolder As String = My.Application.Info.DirectoryPath
+        Dim sFile As String
+
+        GetFolderPath(CSIDL_PERSONAL, sFolder)
+        sFile = System.IO.Path.Combine(sFolder, sSpreadsheet)
+
+        appExcelForUs = CreateObject("Excel.Application")
+        appExcelForUs.Visible = True
+        If System.IO.File.Exists(sFile) Then
+            wbForUser = appExcelForUs.Workbooks.Open(sFile)
+        Else
+            wbForUser = appExcelForUs.Workbooks.Add()
+        End If
+    End Sub
+
     Public Function getDecimalTimeSinceMidnight() As Double
         Dim sTime As String
         Dim lSecondsSinceMidnight As Integer
