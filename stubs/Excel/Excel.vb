@@ -14,18 +14,14 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Visible As Boolean
         Public ReadOnly Property Workbooks As New Workbooks()
 
+        ''' <summary>Nothing to close: the stand-in shows no window and saves nothing.</summary>
         Public Sub Quit()
-            Workbooks.Items.Clear()
         End Sub
     End Class
 
     Public Class Workbooks
-        Friend ReadOnly Items As New List(Of Workbook)
-
         Public Function Add(Optional Template As Object = Nothing) As Workbook
-            Dim book As New Workbook()
-            Items.Add(book)
-            Return book
+            Return New Workbook()
         End Function
 
         Public Function Open(Filename As String) As Workbook
