@@ -15,8 +15,14 @@ gcc -shared -fPIC -o bin/libptyioctl.so stubs/ptyioctl.c -ldl
 
 # The tests' own serial line: the program's end where Mono lists serial ports, the instrument's in /tmp.
 socat pty,raw,echo=0,link=/dev/ttySiSNETtest pty,raw,echo=0,link=/tmp/sisnet-test-instrument &
-trap "kill $!" EXIT
+socat=$!
+# Their own display: Xvfb takes the first display number free on all its sockets and writes it to
+# descriptor 3 once it listens; when it can't start, its messages say why.
+Xvfb -displayfd 3 -nolisten tcp 3>bin/display &
+trap "kill $socat $!" EXIT
+while [ ! -s bin/display ]; do kill -0 $!; sleep 0.1; done
 while [ ! -e /tmp/sisnet-test-instrument ]; do sleep 0.1; done
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 # A home of their own keeps the tests' settings and spreadsheet apart from the user's.
-HOME=$(mktemp -d) xvfb-run -a env LD_PRELOAD="$PWD/bin/libptyioctl.so" mono "$runner" bin/SiSNET.Tests.dll -noshadow
+HOME=$(mktemp -d) DISPLAY=:$(cat bin/display) LD_PRELOAD="$PWD/bin/libptyioctl.so" \
+    mono "$runner" bin/SiSNET.Tests.dll -noshadow
