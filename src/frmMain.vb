@@ -197,7 +197,7 @@ Partial Friend Class frmMain
             ElseIf Character Like vbLf Then
                 CharsFound = True
                 Exit Function
-            ElseIf Character Like "[\S]" Then
+            ElseIf Char.IsControl(Character, 0) Then
                 CharsFound = True
                 Exit Function
             End If
