@@ -33,9 +33,7 @@ Module modMain
     End Sub
 
     Public Function getDecimalTimeSinceMidnight() As Double
-        Dim sTime As String
         Dim lSecondsSinceMidnight As Integer
-        sTime = TimeString
         lSecondsSinceMidnight = CInt(DateAndTime.Timer)
         ' Timer counts seconds since midnight, rounded here to whole seconds; 45000 seconds gives
         ' 12.5 hours.
