@@ -30,9 +30,7 @@ Partial Friend Class frmMain
 
     'Access routine for ComPort data
     Private Function ReadComPort() As String
-        Dim Buffer As String
-        Buffer = ""
-        ReadComPort = Buffer
+        ReadComPort = ""
     End Function
 
     'Required by Windows Form Designer
